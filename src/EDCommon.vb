@@ -337,10 +337,10 @@ Module EDCommon
                 ' Documents". Both fall back to the Documents folder.
                 SearchType = "2"
                 StartSearchFolder = My.Computer.FileSystem.SpecialDirectories.MyDocuments
-                ' ModSearchFolder is the parent of the start folder, cut at the last backslash, so
-                ' "C:\Data\Docs" gives "C:\Data". A path with no backslash makes Substring throw,
-                ' and the general handler reports it.
-                ModSearchFolder = StartSearchFolder.Substring(0, StartSearchFolder.LastIndexOf("\"))
+                ' ModSearchFolder is the parent of the start folder, cut at the last directory
+                ' separator, so "C:\Data\Docs" gives "C:\Data". A path with no separator makes
+                ' Substring throw, and the general handler reports it.
+                ModSearchFolder = StartSearchFolder.Substring(0, StartSearchFolder.LastIndexOf(IO.Path.DirectorySeparatorChar))
                 Exit Sub
             End If
             fs = New FileStream(StartSearch, FileMode.Open, FileAccess.Read)
@@ -350,7 +350,7 @@ Module EDCommon
             If sreadrect = Nothing Then
                 SearchType = "My Documents"
                 StartSearchFolder = My.Computer.FileSystem.SpecialDirectories.MyDocuments
-                ModSearchFolder = StartSearchFolder.Substring(0, StartSearchFolder.LastIndexOf("\"))
+                ModSearchFolder = StartSearchFolder.Substring(0, StartSearchFolder.LastIndexOf(IO.Path.DirectorySeparatorChar))
                 Exit Sub
             End If
             records = sreadrect.Split(splitseparator)
@@ -358,20 +358,20 @@ Module EDCommon
             Select Case SearchType
                 Case "Custom search"
                     StartSearchFolder = records(1)
-                    ModSearchFolder = StartSearchFolder.Substring(0, StartSearchFolder.LastIndexOf("\"))
+                    ModSearchFolder = StartSearchFolder.Substring(0, StartSearchFolder.LastIndexOf(IO.Path.DirectorySeparatorChar))
                 Case "My Documents"
                     StartSearchFolder = My.Computer.FileSystem.SpecialDirectories.MyDocuments
-                    ModSearchFolder = StartSearchFolder.Substring(0, StartSearchFolder.LastIndexOf("\"))
+                    ModSearchFolder = StartSearchFolder.Substring(0, StartSearchFolder.LastIndexOf(IO.Path.DirectorySeparatorChar))
                 Case "My Music"
                     StartSearchFolder = My.Computer.FileSystem.SpecialDirectories.MyMusic
-                    ModSearchFolder = StartSearchFolder.Substring(0, StartSearchFolder.LastIndexOf("\"))
+                    ModSearchFolder = StartSearchFolder.Substring(0, StartSearchFolder.LastIndexOf(IO.Path.DirectorySeparatorChar))
                 Case "My Photos"
                     StartSearchFolder = My.Computer.FileSystem.SpecialDirectories.MyPictures
-                    ModSearchFolder = StartSearchFolder.Substring(0, StartSearchFolder.LastIndexOf("\"))
+                    ModSearchFolder = StartSearchFolder.Substring(0, StartSearchFolder.LastIndexOf(IO.Path.DirectorySeparatorChar))
                 ' Any unrecognised search type falls back to the Documents folder.
                 Case Else
                     StartSearchFolder = My.Computer.FileSystem.SpecialDirectories.MyDocuments
-                    ModSearchFolder = StartSearchFolder.Substring(0, StartSearchFolder.LastIndexOf("\"))
+                    ModSearchFolder = StartSearchFolder.Substring(0, StartSearchFolder.LastIndexOf(IO.Path.DirectorySeparatorChar))
             End Select
             sr.Close()
             fs.Close()
@@ -399,6 +399,35 @@ Module EDCommon
         sw.WriteLine(line)
         sw.Close()
         fs.Close()
+    End Sub
+    Public Sub Load_Folders_To_Search()
+        Dim fs As FileStream
+        Try
+            fs = New FileStream(FoldersToSearch, FileMode.Open, FileAccess.Read)
+            Dim sr As New StreamReader(fs)
+            ' One saved folder a line, as WriteChecked writes them. The table is trimmed to the
+            ' entries read, as Button1_Click trims it, so an empty file leaves an empty table.
+            ReDim ConfigTable(1000)
+            NumConfigEntries = 0
+            Dim sreadrect As String = sr.ReadLine()
+            While sreadrect <> Nothing
+                ReDim Preserve ConfigTable(NumConfigEntries)
+                ConfigTable(NumConfigEntries) = sreadrect
+                NumConfigEntries += 1
+                sreadrect = sr.ReadLine()
+            End While
+            ReDim Preserve ConfigTable(NumConfigEntries - 1)
+            sr.Close()
+            fs.Close()
+        Catch e As UnauthorizedAccessException
+            MsgBox("You do not have the correct Access authority to the Folders To Search folder/file")
+        Catch e As DirectoryNotFoundException
+            MsgBox("Folders To Search file Directory Cannot be Found ")
+        Catch e As FileNotFoundException
+            MsgBox("Folders To Search file Cannot be Found")
+        Catch e As Exception
+            MsgBox("Error Accesing QuaroDex Folders To Search file - " & e.Message)
+        End Try
     End Sub
     Public Sub GetFileStats(ByRef NumConfigEntries As Integer)
         Dim x, i, j, z As Integer
@@ -444,6 +473,7 @@ Module EDCommon
         If StartSearchFolder Is Nothing Then StartSearchFolder = My.Computer.FileSystem.SpecialDirectories.MyDocuments
 
         topLevelInfo = New DirectoryInfo(StartSearchFolder)
+        TreeView.PathSeparator = IO.Path.DirectorySeparatorChar
         If topLevelInfo.Exists Then
             Dim TL As TreeNode = New TreeNode(topLevelInfo.Name)
             TL.Tag = "unchecked"
@@ -590,7 +620,7 @@ Module EDCommon
                 Select Case records(0)
                     Case "1"
                         If BackupFlag = True Then
-                            dirname = "" : backupsize = ""
+                            dirname = "" : backupsize = "" : bkupNum = 0
                             CreateListViewEntry(ListView1, bkupNum, ControlNum, NumFilesBackedUp, dirname, backupsize, BackupFolder, BackupType)
                             BackupFlag = False
                         End If
@@ -630,6 +660,67 @@ Module EDCommon
         Catch e As Exception
             MsgBox("Error Accesing Log File - " & e.Message)
         End Try
+    End Sub
+    Public Sub Run_Backup(ByVal BackupFolder As String)
+        Dim BackupNumber As Integer = LastBackupNumber + 1
+        Dim FilesToBackup As New List(Of FileInfo)
+        Dim tempsize As Double = 0
+        Dim i As Integer
+        CurrBackupFile = Path.Combine(BackupFolder, "QuaroDex Backup " & BackupNumber & " " & Now.ToString("yyyyMMdd HHmmss") & ".zip")
+        ' The "1" record opens the backup; a "3" record closes it when it completes, a "9" when not.
+        Write_Log("1;" & Now.ToString & ";" & BackupNumber & ";" & CurrBackupFile & ";" & BackupType)
+        BackupStatus = "Backup NOT Completed"
+        Try
+            If Directory.Exists(BackupFolder) = False Then
+                MsgBox("Backup Folder " & BackupFolder & " Cannot be Found - Please Select Another Folder")
+            Else
+                ' Each file directly in a selected folder is taken once, when a "yes" row lists
+                ' its extension or "ALL".
+                For i = 0 To NumConfigEntries - 1
+                    Dim dirInfo As New DirectoryInfo(ConfigTable(i))
+                    If dirInfo.Exists Then
+                        For Each fileInfo As FileInfo In dirInfo.GetFiles("*.*")
+                            If IsSelectedType(fileInfo.Extension) Then FilesToBackup.Add(fileInfo)
+                        Next
+                    End If
+                Next i
+                If FilesToBackup.Count = 0 Then
+                    MsgBox("No Files Have Been Selected - Please Select the Folders and Types of Files to Backup")
+                Else
+                    ' Each file is stored under its full path less the root
+                    Using zip As ZipArchive = ZipFile.Open(CurrBackupFile, ZipArchiveMode.Create)
+                        For Each fileInfo As FileInfo In FilesToBackup
+                            zip.CreateEntryFromFile(fileInfo.FullName, fileInfo.FullName.Substring(Path.GetPathRoot(fileInfo.FullName).Length))
+                            tempsize += fileInfo.Length
+                        Next
+                    End Using
+                    ' Bytes to MB as CalcCurrentBackupData counts them
+                    tempsize = tempsize / 1024 / 1000
+                    Write_Log("3;" & FilesToBackup.Count & ";" & Now.ToString & ";" & tempsize.ToString("#,##0.00 MB") & ";" & BackupNumber)
+                    BackupStatus = "Backup Completed - " & FilesToBackup.Count & " Files, " & tempsize.ToString("#,##0.00 MB") & " Backed Up"
+                End If
+            End If
+        Catch e As Exception
+            MsgBox("Error During Backup - " & e.Message)
+        End Try
+        If BackupStatus = "Backup NOT Completed" Then Write_Log("9;" & Now.ToString & ";" & BackupNumber)
+        Load_Last_Backup_Date()
+    End Sub
+    Private Function IsSelectedType(ByVal Extension As String) As Boolean
+        Dim j, y As Integer
+        For j = 0 To UBound(InputTable)
+            If InputTable(j)(1) = "yes" Then
+                For y = 2 To UBound(InputTable(j))
+                    If InputTable(j)(y) = "ALL" Or Extension.ToUpper = "." & CStr(InputTable(j)(y)).ToUpper Then Return True
+                Next
+            End If
+        Next
+        Return False
+    End Function
+    Private Sub Write_Log(ByVal line As String)
+        Dim sw As New StreamWriter(BackupLog, True)
+        sw.WriteLine(line)
+        sw.Close()
     End Sub
     Private Sub CreateListViewEntry(ByRef listview1 As ListView, _
         ByRef imagelistindex As Integer, ByRef datetime As String, _

@@ -498,7 +498,7 @@ Public Class edconfig2
         Dim MyItem As ListViewItem
         MyItem = Nothing
 
-        SearchFolderTemp = ModSearchFolder & "\" & SearchFolderTemp
+        SearchFolderTemp = ModSearchFolder & IO.Path.DirectorySeparatorChar & SearchFolderTemp
         ' The selected folder's path is rebuilt from ModSearchFolder, as in WriteChecked.
         Dim File_List As New System.IO.DirectoryInfo(SearchFolderTemp)
 
@@ -770,10 +770,10 @@ Public Class edconfig2
             ' folder can appear next to its own subfolders.
             If node.Checked Then 'if node is checked...
                 'Write out the complete path for this node...
-                SW.WriteLine(EDCommon.ModSearchFolder & "\" & node.FullPath)
+                SW.WriteLine(EDCommon.ModSearchFolder & IO.Path.DirectorySeparatorChar & node.FullPath)
 
                 ReDim Preserve ConfigTable(CurrEntry)
-                ConfigTable(CurrEntry) = EDCommon.ModSearchFolder & "\" & node.FullPath
+                ConfigTable(CurrEntry) = EDCommon.ModSearchFolder & IO.Path.DirectorySeparatorChar & node.FullPath
 
                 CurrEntry = CurrEntry + 1
 
@@ -1100,7 +1100,7 @@ Public Class edconfig2
             ' ListView2 rows are added in InputTable order and never sorted. Button2_Click and
             ' ListView2_SelectedIndexChanged use the row Index directly as the InputTable index,
             ' so this order must stay aligned.
-            MyItem = New ListViewItem(InputTable(LoopCounter)(0), ImageCounter)
+            MyItem = New ListViewItem(CStr(InputTable(LoopCounter)(0)), ImageCounter)
 
             SubItemList = New ListViewItem.ListViewSubItem() _
             {New ListViewItem.ListViewSubItem(MyItem, NumFiles(LoopCounter).ToString("##,##0")), _
@@ -1161,18 +1161,18 @@ Public Class edconfig2
             StartSearchFolder = My.Computer.FileSystem.SpecialDirectories.MyMusic  ' Set the start search folder = MyMusic directory
 
             ' ModSearchFolder is the parent of the start folder; "D:\Data\Music" gives "D:\Data".
-            ' Tree paths are rebuilt as ModSearchFolder & "\" & node.FullPath.
-            ModSearchFolder = StartSearchFolder.Substring(0, StartSearchFolder.LastIndexOf("\"))
+            ' Tree paths are rebuilt as ModSearchFolder & IO.Path.DirectorySeparatorChar & node.FullPath.
+            ModSearchFolder = StartSearchFolder.Substring(0, StartSearchFolder.LastIndexOf(IO.Path.DirectorySeparatorChar))
             SearchType = RadioButton7.Tag
 
 
         ElseIf RadioButton4.Checked = True Then
             StartSearchFolder = My.Computer.FileSystem.SpecialDirectories.MyDocuments
-            ModSearchFolder = StartSearchFolder.Substring(0, StartSearchFolder.LastIndexOf("\"))
+            ModSearchFolder = StartSearchFolder.Substring(0, StartSearchFolder.LastIndexOf(IO.Path.DirectorySeparatorChar))
             SearchType = RadioButton4.Tag
         ElseIf RadioButton6.Checked = True Then
             StartSearchFolder = My.Computer.FileSystem.SpecialDirectories.MyPictures
-            ModSearchFolder = StartSearchFolder.Substring(0, StartSearchFolder.LastIndexOf("\"))
+            ModSearchFolder = StartSearchFolder.Substring(0, StartSearchFolder.LastIndexOf(IO.Path.DirectorySeparatorChar))
             SearchType = RadioButton6.Tag
 
 
@@ -1187,7 +1187,7 @@ Public Class edconfig2
                 Exit Sub
             Else
                 StartSearchFolder = Label5.Text
-                ModSearchFolder = StartSearchFolder.Substring(0, StartSearchFolder.LastIndexOf("\"))
+                ModSearchFolder = StartSearchFolder.Substring(0, StartSearchFolder.LastIndexOf(IO.Path.DirectorySeparatorChar))
 
                 SearchType = RadioButton5.Tag
                 My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\quaroDex\Backup 3.0", "Last Start", Label5.Text)
