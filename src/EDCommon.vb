@@ -668,7 +668,7 @@ Module EDCommon
         Dim i As Integer
         CurrBackupFile = Path.Combine(BackupFolder, "QuaroDex Backup " & BackupNumber & " " & Now.ToString("yyyyMMdd HHmmss") & ".zip")
         ' The "1" record opens the backup; a "3" record closes it when it completes, a "9" when not.
-        Write_Log("1;" & Now.ToString & ";" & BackupNumber & ";" & CurrBackupFile & ";" & BackupType)
+        Write_Log("1;" & Now.ToString("g") & ";" & BackupNumber & ";" & CurrBackupFile & ";" & BackupType)
         BackupStatus = "Backup NOT Completed"
         Try
             If Directory.Exists(BackupFolder) = False Then
@@ -696,14 +696,14 @@ Module EDCommon
                     End Using
                     ' Bytes to MB as CalcCurrentBackupData counts them
                     tempsize = tempsize / 1024 / 1000
-                    Write_Log("3;" & FilesToBackup.Count & ";" & Now.ToString & ";" & tempsize.ToString("#,##0.00 MB") & ";" & BackupNumber)
+                    Write_Log("3;" & FilesToBackup.Count & ";" & Now.ToString("g") & ";" & tempsize.ToString("#,##0.00 MB") & ";" & BackupNumber)
                     BackupStatus = "Backup Completed - " & FilesToBackup.Count & " Files, " & tempsize.ToString("#,##0.00 MB") & " Backed Up"
                 End If
             End If
         Catch e As Exception
             MsgBox("Error During Backup - " & e.Message)
         End Try
-        If BackupStatus = "Backup NOT Completed" Then Write_Log("9;" & Now.ToString & ";" & BackupNumber)
+        If BackupStatus = "Backup NOT Completed" Then Write_Log("9;" & Now.ToString("g") & ";" & BackupNumber)
         Load_Last_Backup_Date()
     End Sub
     Private Function IsSelectedType(ByVal Extension As String) As Boolean

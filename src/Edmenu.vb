@@ -88,7 +88,6 @@ Public Class Edmenu
     '::::::::::::::::::::::::::::::::::::::::::::::::::::::::::::::::::::::::::::::::::::
 
     Friend Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
-        Timer1.Stop()  ' No second tick while a backup or a message is still running
         If My.Computer.Registry.GetValue("HKEY_CURRENT_USER\Software\quaroDex\Backup 3.0", "Running", "No") = "Yes" Then
             My.Computer.Registry.SetValue("HKEY_CURRENT_USER\Software\quaroDex\Backup 3.0", "Running", "No")
             Me.Visible = True
@@ -97,6 +96,7 @@ Public Class Edmenu
         End If
 
         If AutoBackup = "yes" And Now >= NextBackup Then
+            Timer1.Stop()  ' No second backup starts while this one or its message runs
             BackupType = "Auto"
             Run_Backup(BackupDir)
             ' The next backup moves on by whole intervals until it lies in the future
@@ -109,12 +109,14 @@ Public Class Edmenu
             End While
             Update_Config()
             ShowBackupInfo()
+            Timer1.Start()
         End If
 
+        ' The timer keeps running while the reminder waits for its OK, so a backup that falls due
+        ' meanwhile still runs.
         If Reminder > 0 And Not ReminderShown And Now > LastBackup.AddDays(Reminder) Then
             ReminderShown = True
             MsgBox("A Backup has not happened in the last " & Reminder & " days - Please run a Backup")
         End If
-        Timer1.Start()
     End Sub
 End Class

@@ -32,7 +32,7 @@ Partial Class eDEULA
         Me.TextBox1.ReadOnly = True
         Me.TextBox1.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
         Me.TextBox1.Size = New System.Drawing.Size(456, 220)
-        Me.TextBox1.TabIndex = 0
+        Me.TextBox1.TabIndex = 2
         Me.TextBox1.Text = "quaroDex Backup 3.0 - Trial Licence" & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & Global.Microsoft.VisualBasic.ChrW(13) & Global.Microsoft.VisualBasic.ChrW(10) & _
             "You may use this trial version on one computer for 30 days from the day you accept this licence. " & _
             "After 30 days the trial ends and the program no longer opens its menu. " & _
@@ -46,7 +46,7 @@ Partial Class eDEULA
         Me.Button1.Location = New System.Drawing.Point(262, 245)
         Me.Button1.Name = "Button1"
         Me.Button1.Size = New System.Drawing.Size(100, 30)
-        Me.Button1.TabIndex = 1
+        Me.Button1.TabIndex = 0
         Me.Button1.Text = "Accept"
         Me.Button1.UseVisualStyleBackColor = True
         '
@@ -56,7 +56,7 @@ Partial Class eDEULA
         Me.Button2.Location = New System.Drawing.Point(368, 245)
         Me.Button2.Name = "Button2"
         Me.Button2.Size = New System.Drawing.Size(100, 30)
-        Me.Button2.TabIndex = 2
+        Me.Button2.TabIndex = 1
         Me.Button2.Text = "Decline"
         Me.Button2.UseVisualStyleBackColor = True
         '
