@@ -407,7 +407,6 @@ Module EDCommon
             Dim sr As New StreamReader(fs)
             ' One saved folder a line, as WriteChecked writes them. The table is trimmed to the
             ' entries read, as Button1_Click trims it, so an empty file leaves an empty table.
-            ReDim ConfigTable(1000)
             NumConfigEntries = 0
             Dim sreadrect As String = sr.ReadLine()
             While sreadrect <> Nothing
