@@ -52,8 +52,8 @@ Module EDCommon
     Public keyValue2 As Date
     Private mobNotifyIcon As NotifyIcon
     Private WithEvents mobContextMenu As ContextMenuStrip
-    Public Declare Function OpenIcon Lib "user32" (ByVal hwnd As Long) As Long
-    Public Declare Function SetForegroundWindow Lib "user32" (ByVal hwnd As Long) As Long
+    Public Declare Function OpenIcon Lib "user32" (ByVal hwnd As IntPtr) As Integer
+    Public Declare Function SetForegroundWindow Lib "user32" (ByVal hwnd As IntPtr) As Integer
     Public StartMode As String = "Auto"
     Public Structure HeaderRecord
         Public HR_RecType As Char
@@ -179,6 +179,7 @@ Module EDCommon
             ' also at the first blank line.
             While sreadrect <> Nothing
                 records = sreadrect.Split(splitseparator)
+                ReDim Preserve InputTable(InpRecNum)
                 InputTable(InpRecNum) = records
                 sreadrect = sr.ReadLine()
                 InpRecNum += 1
@@ -197,6 +198,8 @@ Module EDCommon
             MsgBox("File Types file Cannot be Found")
         Catch e As Exception
             MsgBox("Error Accesing File Types file - " & e.Message)
+        Finally
+            If fs IsNot Nothing Then fs.Close()
         End Try
     End Sub
     Public Sub Load_Last_Backup_Date()
@@ -239,6 +242,8 @@ Module EDCommon
             MsgBox("QuaroDex log file Cannot be Found")
         Catch e As Exception
             MsgBox("Error Accesing QuaroDex log file - " & e.Message)
+        Finally
+            If fs IsNot Nothing Then fs.Close()
         End Try
     End Sub
     Public Sub Load_Schedule()
@@ -293,6 +298,8 @@ Module EDCommon
             MsgBox("Schedule file Cannot be Found")
         Catch e As Exception
             MsgBox("Error Accesing QuaroDex Schedule file - " & e.Message)
+        Finally
+            If fs IsNot Nothing Then fs.Close()
         End Try
     End Sub
     Public Sub Update_Config()
@@ -384,6 +391,8 @@ Module EDCommon
             MsgBox("Start Search file Cannot be Found")
         Catch e As Exception
             MsgBox("Error Accesing QuaroDex Start Search file - " & e.Message)
+        Finally
+            If fs IsNot Nothing Then fs.Close()
         End Try
     End Sub
     Public Sub Update_Folder_Search()
@@ -426,6 +435,8 @@ Module EDCommon
             MsgBox("Folders To Search file Cannot be Found")
         Catch e As Exception
             MsgBox("Error Accesing QuaroDex Folders To Search file - " & e.Message)
+        Finally
+            If fs IsNot Nothing Then fs.Close()
         End Try
     End Sub
     Public Sub GetFileStats(ByRef NumConfigEntries As Integer)
@@ -555,9 +566,12 @@ Module EDCommon
                                     j = 9999
                                 Next
                             Else
-                                For Each fileInfo As FileInfo In dirInfo.GetFiles("*." & InputTable(j)(y))
-                                    filecount += 1
-                                    tempsize += fileInfo.Length
+                                ' Extensions are compared without regard to case, as GetFileStats does.
+                                For Each fileInfo As FileInfo In dirInfo.GetFiles("*.*")
+                                    If fileInfo.Extension.ToUpper = "." & CStr(InputTable(j)(y)).ToUpper Then
+                                        filecount += 1
+                                        tempsize += fileInfo.Length
+                                    End If
                                 Next
                             End If
                         Next
@@ -658,6 +672,8 @@ Module EDCommon
             MsgBox("Log File Cannot be Found")
         Catch e As Exception
             MsgBox("Error Accesing Log File - " & e.Message)
+        Finally
+            If fs IsNot Nothing Then fs.Close()
         End Try
     End Sub
     Public Sub Run_Backup(ByVal BackupFolder As String)

@@ -249,7 +249,7 @@ Public Class edconfig2
                         'Warning - LoopCounter2 refer to Extensions with the InputTable
                         'LoopCounter1 referes to whether DOCs, XLS, GIFS, etc
                         If InputTable(LoopCounter)(LoopCounter2) = "ALL" _
-                        Or Temp.Extension = "." & InputTable(LoopCounter)(LoopCounter2) Then 'Compare if input table extension = file extensions
+                        Or Temp.Extension.ToUpper = "." & InputTable(LoopCounter)(LoopCounter2).ToUpper Then 'Compare if input table extension = file extensions
                             ' FileSize(n) and NumFiles(n) are indexed by InputTable row, so both
                             ' arrays must have at least UBound(InputTable)+1 slots.
                             FileSize(LoopCounter) += Temp.Length  'Summing the size of files
@@ -687,6 +687,7 @@ Public Class edconfig2
 
         End If
 
+        Me.Label6.Text = ""  ' Clears an earlier failure, so this save is judged afresh
         Try
             Dim file_stream As New System.IO.FileStream("c:\quaroDex\FoldersToSearch.txt", _
             System.IO.FileMode.Create, System.IO.FileAccess.Write)
@@ -881,21 +882,25 @@ Public Class edconfig2
             MsgBox("Error in Form 'eDConfig' - You do not have the correct Access authority to the folder/file")
             Label6.Text = "DATA NOT UPDATED!!!"
             Label6.Refresh()
+            Cursor = Cursors.Default
             Exit Sub
         Catch DirNotFoundEx As System.IO.DirectoryNotFoundException
             MsgBox("Error in Form 'eDConfig' - Directory Cannot be Found - Data Not Updated")
             Label6.Text = "DATA NOT UPDATED!!!"
             Label6.Refresh()
+            Cursor = Cursors.Default
             Exit Sub
         Catch FileNotFoundEx As System.IO.FileNotFoundException
             MsgBox("Error in Form 'eDConfig' - File Cannot be Found")
             Label6.Text = "DATA NOT UPDATED!!!"
             Label6.Refresh()
+            Cursor = Cursors.Default
             Exit Sub
         Catch ex As Exception
             MsgBox("Error in Form 'eDConfig (Button2)' - " & ex.Message)
             Label6.Text = "DATA NOT UPDATED!!!"
             Label6.Refresh()
+            Cursor = Cursors.Default
             Exit Sub
         Finally
         End Try
@@ -1157,6 +1162,7 @@ Public Class edconfig2
 
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
 
+        InputError = False  ' Set when the choice is refused, so Next stays on this step
         If RadioButton7.Checked = True Then  ' If My Music Radio Button clicked, then
             StartSearchFolder = My.Computer.FileSystem.SpecialDirectories.MyMusic  ' Set the start search folder = MyMusic directory
 
@@ -1184,6 +1190,7 @@ Public Class edconfig2
             ' the Last Start registry value, which edconfig_Load shows in Label5 next time.
             If Label5.Text = "" Then
                 MsgBox("You Must Select The Folder Where You Would Like Quarodex To Start The Search")
+                InputError = True
                 Exit Sub
             Else
                 StartSearchFolder = Label5.Text
@@ -1572,6 +1579,7 @@ Public Class edconfig2
 
         If CurrScreen = "Start Search" Then
             Button4_Click(sender, e)
+            If InputError Then Exit Sub
             Cursor = Cursors.WaitCursor
             ' The start folder may have just changed, so the old tree is removed and rebuilt. This
             ' needs the tree to have a root node.

@@ -21,6 +21,13 @@ Public Class RestoreTests
                       "1:d4|Auto|4|f4.zip|2|0.01 MB",
                       "0:d5|Manual|5|f5.zip||"}, Rows(restore))
         restore.Hide()  ' Closing it would show the menu
+
+        ' A line that cannot be read stops the list, and the log is released for the next backup.
+        File.WriteAllLines("c:\quaroDex\BackupLog.txt", {"1;d1;1;f1.zip;Manual", "1;d2;x;f2.zip;Manual"})
+        restore = New EDRestore
+        Assert.Single(Messages(AddressOf restore.Show))
+        restore.Hide()
+        File.AppendAllText("c:\quaroDex\BackupLog.txt", "9;d2;2")
     End Sub
 
     <Fact>

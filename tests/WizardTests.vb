@@ -16,6 +16,9 @@ Public Class WizardTests
         wizard.RadioButton5.Checked = True
         wizard.Label5.Text = ""
         Assert.Equal({"You Must Select The Folder Where You Would Like Quarodex To Start The Search"}, Messages(Sub() wizard.Button4.PerformClick()))
+        ' Next is refused the same way and stays on this step.
+        Assert.Single(Messages(Sub() GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(wizard.Label24, {EventArgs.Empty})))
+        Assert.Equal("Start Search", wizard.CurrScreen)
         wizard.Label5.Text = docs
         wizard.Button4.PerformClick()
         wizard.Close()
@@ -39,7 +42,13 @@ Public Class WizardTests
         Dim wizard As edconfig2 = OpenWizard()
         wizard.GroupBox1.Visible = True  ' the Folder Search step
         wizard.TreeView1.Nodes(0).Nodes.Cast(Of TreeNode).Single(Function(n) n.Text = "sub").Checked = True
+        ' A save that fails, then one that succeeds.
+        File.Delete("c:\quaroDex\FoldersToSearch.txt")
+        Directory.CreateDirectory("c:\quaroDex\FoldersToSearch.txt")
+        Assert.Single(Messages(Sub() wizard.Button1.PerformClick()))
+        Directory.Delete("c:\quaroDex\FoldersToSearch.txt")
         wizard.Button1.PerformClick()
+        Assert.Equal("Changes Have Been Saved", wizard.Label6.Text)
         Assert.Equal({subFolder, deep}, wizard.ListBox2.Items.Cast(Of String).ToArray())
         wizard.Close()
         Assert.Equal({subFolder, deep}, File.ReadAllLines("c:\quaroDex\FoldersToSearch.txt"))
@@ -83,14 +92,14 @@ Public Class WizardTests
     Public Sub CategoryCountsAndStatusStripTotals()
         NewWorkingFolder()
         LoadSettings()
-        Dim docs As String = MakeFolder("docs", "b.txt", "c.jpg", "d.xyz")
+        Dim docs As String = MakeFolder("docs", "b.txt", "c.jpg", "d.xyz", "E.DOC")
         File.WriteAllBytes(Path.Combine(docs, "a.doc"), New Byte(2047999) {})
         ConfigTable = {docs} : NumConfigEntries = 1
         InputTable(1)(1) = "yes"  ' Word Processing
         Dim wizard As edconfig2 = OpenWizard()
         Dim counts As String() = wizard.ListView2.Items.Cast(Of ListViewItem).Select(Function(i) i.SubItems(1).Text).ToArray()
-        Assert.Equal({"4", "2", "0", "0", "1", "0", "0"}, counts)
-        Assert.Equal("Number of Files in Current Backup is 2", wizard.ToolStripStatusLabel1.Text)
+        Assert.Equal({"5", "3", "0", "0", "1", "0", "0"}, counts)
+        Assert.Equal("Number of Files in Current Backup is 3", wizard.ToolStripStatusLabel1.Text)
         Assert.Equal("Size of Files in Current Backup is 2 MB", wizard.ToolStripStatusLabel2.Text)
         wizard.Close()
     End Sub
@@ -109,6 +118,10 @@ Public Class WizardTests
         ReDim InputTable(10)
         LoadExtensions(0)
         Assert.Equal({"no", "yes", "no", "no", "yes", "no", "no"}, InputTable.Select(Function(row) CStr(row(1))).ToArray())
+        ' More types than the table first held are all read.
+        File.WriteAllLines("c:\quaroDex\TypesOfFiles.txt", Enumerable.Range(1, 12).Select(Function(n) "Type " & n & ";no;t" & n))
+        Assert.Empty(Messages(Sub() LoadExtensions(0)))
+        Assert.Equal("Type 12", InputTable(11)(0))
     End Sub
 
     <Fact>
