@@ -677,19 +677,19 @@ Public Class edconfig2
 
         ' File.Move throws when the target exists, so the old .backup is deleted first. If writing
         ' the new file then fails, the previous list survives as .backup.
-        If My.Computer.FileSystem.FileExists("c:\quaroDex\FoldersToSearch.txt") = True Then  ' If file already exists, then
+        If My.Computer.FileSystem.FileExists(FoldersToSearch) = True Then  ' If file already exists, then
 
-            If My.Computer.FileSystem.FileExists("c:\quaroDex\FoldersToSearch.backup") = True Then  ' If file already exists,
-                System.IO.File.Delete("c:\quaroDex\FoldersToSearch.backup")  ' Then delete file
+            If My.Computer.FileSystem.FileExists(FoldersToSearchBackup) = True Then  ' If file already exists,
+                System.IO.File.Delete(FoldersToSearchBackup)  ' Then delete file
             End If
 
-            System.IO.File.Move("c:\quaroDex\FoldersToSearch.txt", "c:\quaroDex\FoldersToSearch.backup")  ' Delete/Rename original
+            System.IO.File.Move(FoldersToSearch, FoldersToSearchBackup)  ' Delete/Rename original
 
         End If
 
         Me.Label6.Text = ""  ' Clears an earlier failure, so this save is judged afresh
         Try
-            Dim file_stream As New System.IO.FileStream("c:\quaroDex\FoldersToSearch.txt", _
+            Dim file_stream As New System.IO.FileStream(FoldersToSearch, _
             System.IO.FileMode.Create, System.IO.FileAccess.Write)
             Dim stream_writer As New System.IO.StreamWriter(file_stream)
             CurrEntry = 0
@@ -824,14 +824,14 @@ Public Class edconfig2
 
         ' Same rotation as Button1_Click: the old .backup is removed so File.Move can rename the
         ' current file.
-        If My.Computer.FileSystem.FileExists("c:\quaroDex\TypesOfFiles.txt") = True Then  ' If file currently exists
-            If My.Computer.FileSystem.FileExists("c:\quaroDex\TypesOfFiles.backup") = True Then  ' Check for Backup file
+        If My.Computer.FileSystem.FileExists(TypesOfFiles) = True Then  ' If file currently exists
+            If My.Computer.FileSystem.FileExists(TypesOfFilesBackup) = True Then  ' Check for Backup file
 
-                System.IO.File.Delete("c:\quaroDex\TypesOfFiles.backup")  ' If exists, delete backup
+                System.IO.File.Delete(TypesOfFilesBackup)  ' If exists, delete backup
 
             End If
 
-            System.IO.File.Move("c:\quaroDex\TypesOfFiles.txt", "c:\quaroDex\TypesOfFiles.backup") ' Rename original file to backup
+            System.IO.File.Move(TypesOfFiles, TypesOfFilesBackup) ' Rename original file to backup
 
         End If
 
@@ -841,7 +841,7 @@ Public Class edconfig2
         Dim l2_listviewItemCollection As ListView.ListViewItemCollection
 
         Try
-            Dim file_stream As New System.IO.FileStream("c:\quaroDex\TypesOfFiles.txt", _
+            Dim file_stream As New System.IO.FileStream(TypesOfFiles, _
             System.IO.FileMode.Create, System.IO.FileAccess.Write)
             Dim stream_writer As New System.IO.StreamWriter(file_stream)
 
