@@ -601,16 +601,16 @@ Module EDCommon
     End Sub
     Public Sub formatbackupdetails(ByRef ListView1 As ListView)
         Dim backupsize As String
-        Dim dirname As String
-        Dim BackupFlag As Boolean = False
-        Dim ControlNum As String
         Dim NumFilesBackedUp As String
+        Dim BackupFlag As Boolean = False
+        Dim BackupDateTime As String
+        Dim ControlNum As String
+        Dim BackupFile As String
         Dim BackupType As String
-        Dim BackupFolder As String
         Dim splitseparator(0) As Char : splitseparator(0) = ";"
         Dim fs As FileStream
         Dim records() As String
-        Dim bkupNum As Integer
+        Dim imagelistindex As Integer
         Try
             fs = New FileStream(BackupLog, FileMode.Open, FileAccess.Read)
             Dim sr As New StreamReader(fs)
@@ -626,40 +626,40 @@ Module EDCommon
             Dim sreadrect As String = sr.ReadLine()
             While sreadrect <> Nothing
                 records = sreadrect.Split(splitseparator)
-                ' In the log, a "1" record opens a backup. A "3" record closes it with a folder
+                ' In the log, a "1" record opens a backup. A "3" record closes it with a file count
                 ' and size and shows image 1. A "9" record closes it without them and shows image
                 ' 0. A "1" still open when the next "1" arrives, or at end of file, is listed with
-                ' blank folder and size.
+                ' blank file count and size.
                 Select Case records(0)
                     Case "1"
                         If BackupFlag = True Then
-                            dirname = "" : backupsize = "" : bkupNum = 0
-                            CreateListViewEntry(ListView1, bkupNum, ControlNum, NumFilesBackedUp, dirname, backupsize, BackupFolder, BackupType)
+                            NumFilesBackedUp = "" : backupsize = "" : imagelistindex = 0
+                            CreateListViewEntry(ListView1, imagelistindex, BackupDateTime, ControlNum, NumFilesBackedUp, backupsize, BackupType, BackupFile)
                             BackupFlag = False
                         End If
                         BackupFlag = True
-                        ' The file count is reformatted with thousands separators, so 12345 shows
-                        ' as "12,345". A non-numeric count raises an error that stops reading the
-                        ' rest of the log.
-                        ControlNum = records(1) : NumFilesBackedUp = CType(records(2), Integer).ToString("###,##0") : BackupType = records(3) : BackupFolder = records(4)
+                        ' The backup number is reformatted with thousands separators, so 12345
+                        ' shows as "12,345". A non-numeric number raises an error that stops
+                        ' reading the rest of the log.
+                        BackupDateTime = records(1) : ControlNum = CType(records(2), Integer).ToString("###,##0") : BackupFile = records(3) : BackupType = records(4)
                     Case "3"
-                        dirname = records(1)
+                        NumFilesBackedUp = records(1)
                         backupsize = records(3)
-                        bkupNum = 1
-                        CreateListViewEntry(ListView1, bkupNum, ControlNum, NumFilesBackedUp, dirname, backupsize, BackupFolder, BackupType)
+                        imagelistindex = 1
+                        CreateListViewEntry(ListView1, imagelistindex, BackupDateTime, ControlNum, NumFilesBackedUp, backupsize, BackupType, BackupFile)
                         BackupFlag = False
                     Case "9"
-                        dirname = "" : backupsize = ""
-                        bkupNum = 0
-                        CreateListViewEntry(ListView1, bkupNum, ControlNum, NumFilesBackedUp, dirname, backupsize, BackupFolder, BackupType)
+                        NumFilesBackedUp = "" : backupsize = ""
+                        imagelistindex = 0
+                        CreateListViewEntry(ListView1, imagelistindex, BackupDateTime, ControlNum, NumFilesBackedUp, backupsize, BackupType, BackupFile)
                         BackupFlag = False
                 End Select
                 sreadrect = sr.ReadLine()
             End While
             If BackupFlag = True Then
-                dirname = "" : backupsize = ""
-                bkupNum = 0
-                CreateListViewEntry(ListView1, bkupNum, ControlNum, NumFilesBackedUp, dirname, backupsize, BackupFolder, BackupType)
+                NumFilesBackedUp = "" : backupsize = ""
+                imagelistindex = 0
+                CreateListViewEntry(ListView1, imagelistindex, BackupDateTime, ControlNum, NumFilesBackedUp, backupsize, BackupType, BackupFile)
             End If
             sr.Close()
             fs.Close()
@@ -741,14 +741,14 @@ Module EDCommon
         ByRef imagelistindex As Integer, ByRef datetime As String, _
         ByRef ControlNum As String, ByRef NumFiles As String, _
         ByRef BackupSize As String, ByRef BackupType As String, _
-        ByRef BackupDir As String)
+        ByRef BackupFile As String)
         Dim lvi As ListViewItem = Nothing
         lvi = New ListViewItem(datetime, imagelistindex)
         Dim lvsiArray() As ListViewItem.ListViewSubItem
         Dim subitems(4) As ListViewItem.ListViewSubItem
         subitems(0) = (New ListViewItem.ListViewSubItem(lvi, BackupType))
         subitems(1) = (New ListViewItem.ListViewSubItem(lvi, ControlNum))
-        subitems(2) = (New ListViewItem.ListViewSubItem(lvi, BackupDir))
+        subitems(2) = (New ListViewItem.ListViewSubItem(lvi, BackupFile))
         subitems(3) = (New ListViewItem.ListViewSubItem(lvi, NumFiles))
         subitems(4) = (New ListViewItem.ListViewSubItem(lvi, BackupSize))
 
