@@ -141,21 +141,21 @@ Module EDCommon
 
     End Sub
     Public Sub ActivatePrevInstance(ByVal argStrAppToFind As String)
-        Dim proc As New Process
-        Dim ws As Long
-        Dim openedWS As Long
+        Dim proc As Process
+        Dim ws As IntPtr
+        Dim openedWS As Integer
         For Each proc In Process.GetProcesses
             If UCase(proc.ProcessName) = UCase("quarodex") Then
                 AppActivate(proc.Id)
                 MsgBox("Another instance of " & argStrAppToFind & " is already running on this machine. You cannot " & _
                 "run TWO instances at a time. Please use the other instance.")
-                ws = proc.MainWindowHandle.ToInt32
+                ws = proc.MainWindowHandle
                 Exit For
             End If
         Next
         ' A zero handle means no matching process with a window was found, so nothing is brought
         ' forward.
-        If ws = 0 Then Exit Sub
+        If ws = IntPtr.Zero Then Exit Sub
         'Load in mimimized state to avoid getting focus and restore back after setting foreground
         openedWS = OpenIcon(ws)
         openedWS = SetForegroundWindow(ws)
@@ -206,7 +206,6 @@ Module EDCommon
         Dim splitseparator(0) As Char : splitseparator(0) = ";"
         Dim fs As FileStream
         Dim records() As String
-        Dim lvi As ListViewItem
         Try
             If File.Exists(BackupLog) = False Then
                 MsgBox("Cannot Find QuaroDex log file ")
@@ -214,7 +213,6 @@ Module EDCommon
             End If
             fs = New FileStream(BackupLog, FileMode.Open, FileAccess.Read)
             Dim sr As New StreamReader(fs)
-            lvi = Nothing
             Dim sreadrect As String = sr.ReadLine()
             While sreadrect <> Nothing
                 records = sreadrect.Split(splitseparator)
@@ -250,7 +248,6 @@ Module EDCommon
         Dim splitseparator(0) As Char : splitseparator(0) = ";"
         Dim fs As FileStream
         Dim records() As String
-        Dim lvi As ListViewItem
         Try
             If File.Exists(BackupSchedule) = False Then
                 MsgBox("Cannot Find QuaroDex Schedule file")
@@ -258,7 +255,6 @@ Module EDCommon
             End If
             fs = New FileStream(BackupSchedule, FileMode.Open, FileAccess.Read)
             Dim sr As New StreamReader(fs)
-            lvi = Nothing
             Dim sreadrect As String = sr.ReadLine()
             If sreadrect = Nothing Then
                 MsgBox("No Data Found in Schedule file")
@@ -336,7 +332,6 @@ Module EDCommon
         Dim splitseparator(0) As Char : splitseparator(0) = ";"
         Dim fs As FileStream
         Dim records() As String
-        Dim lvi As ListViewItem
         Try
             If File.Exists(StartSearch) = False Then
                 MsgBox("Cannot Find QuaroDex Folder Search file")
@@ -352,7 +347,6 @@ Module EDCommon
             End If
             fs = New FileStream(StartSearch, FileMode.Open, FileAccess.Read)
             Dim sr As New StreamReader(fs)
-            lvi = Nothing
             Dim sreadrect As String = sr.ReadLine()
             If sreadrect = Nothing Then
                 SearchType = "My Documents"
@@ -742,18 +736,15 @@ Module EDCommon
         ByRef ControlNum As String, ByRef NumFiles As String, _
         ByRef BackupSize As String, ByRef BackupType As String, _
         ByRef BackupFile As String)
-        Dim lvi As ListViewItem = Nothing
-        lvi = New ListViewItem(datetime, imagelistindex)
-        Dim lvsiArray() As ListViewItem.ListViewSubItem
+        Dim lvi As New ListViewItem(datetime, imagelistindex)
         Dim subitems(4) As ListViewItem.ListViewSubItem
-        subitems(0) = (New ListViewItem.ListViewSubItem(lvi, BackupType))
-        subitems(1) = (New ListViewItem.ListViewSubItem(lvi, ControlNum))
-        subitems(2) = (New ListViewItem.ListViewSubItem(lvi, BackupFile))
-        subitems(3) = (New ListViewItem.ListViewSubItem(lvi, NumFiles))
-        subitems(4) = (New ListViewItem.ListViewSubItem(lvi, BackupSize))
+        subitems(0) = New ListViewItem.ListViewSubItem(lvi, BackupType)
+        subitems(1) = New ListViewItem.ListViewSubItem(lvi, ControlNum)
+        subitems(2) = New ListViewItem.ListViewSubItem(lvi, BackupFile)
+        subitems(3) = New ListViewItem.ListViewSubItem(lvi, NumFiles)
+        subitems(4) = New ListViewItem.ListViewSubItem(lvi, BackupSize)
 
-        lvsiArray = subitems
-        lvi.SubItems.AddRange(lvsiArray)
+        lvi.SubItems.AddRange(subitems)
         listview1.Items.Add(lvi)
 
     End Sub
