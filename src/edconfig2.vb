@@ -838,15 +838,15 @@ Public Class edconfig2
         Dim LoopCounter As Integer
         Dim CurrLine As String
         Dim l_listviewItem As ListViewItem
-        Dim l2_listviewItemCollection As ListView.ListViewItemCollection
+        Dim l_listviewItemCollection As ListView.ListViewItemCollection
 
         Try
             Dim file_stream As New System.IO.FileStream(TypesOfFiles, _
             System.IO.FileMode.Create, System.IO.FileAccess.Write)
             Dim stream_writer As New System.IO.StreamWriter(file_stream)
 
-            l2_listviewItemCollection = ListView2.Items
-            For Each l_listviewItem In l2_listviewItemCollection
+            l_listviewItemCollection = ListView2.Items
+            For Each l_listviewItem In l_listviewItemCollection
 
                 CurrLine = l_listviewItem.Text
 
@@ -945,8 +945,8 @@ Public Class edconfig2
     '           FirstBackup - Date/Time of the Next scheduled backup
     '           NextBackup - Date of the Next scheduled backup
     '           BackupDir - Directory where Automatic Backup info will be stored in
-    '  Outputs: Schedule.txt file and Upddated Schedule parameters above
-    '    Calls: Update_Config - routine that updates the Schedule.txt file
+    '  Outputs: BackupSchedule.txt file and Upddated Schedule parameters above
+    '    Calls: Update_Config - routine that updates the BackupSchedule.txt file
     ' Comments: 
     '  Created: 1/22/08
     '  Changed: 
@@ -1204,7 +1204,7 @@ Public Class edconfig2
 
         Beep()  ' I simple beep command
         Cursor = Cursors.Default  ' This returns the cursor back to default state
-        Update_Folder_Search()  ' This routine actually writes the setup info to the 'File_Search.txt' file
+        Update_Folder_Search()  ' This routine actually writes the setup info to the 'StartSearch.txt' file
         Label6.Text = "Changes Have Been Saved"  ' Displays the message below the 'Select Files' message on the interface
         Label6.Refresh()
 
