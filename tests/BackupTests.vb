@@ -2,7 +2,7 @@
 Public Class BackupTests
     ' A selection of one folder: its .doc files are listed by two "yes" rows, .jpg by a "no" row.
     Private Function SelectDocs() As String
-        File.WriteAllLines("c:\quaroDex\TypesOfFiles.txt", {"All File Types;no;ALL", "Word Processing;yes;doc;txt", "Photos;no;jpg", "Letters;yes;doc"})
+        File.WriteAllLines(TypesOfFiles, {"All File Types;no;ALL", "Word Processing;yes;doc;txt", "Photos;no;jpg", "Letters;yes;doc"})
         ReDim InputTable(10)
         LoadExtensions(0)
         Dim docs As String = MakeFolder("docs", "a.doc", "b.txt", "c.jpg")
@@ -18,7 +18,7 @@ Public Class BackupTests
     <Fact>
     Public Sub BackupArchivesTheSelectedFilesOnceAndLogsIt()
         NewWorkingFolder()
-        File.WriteAllLines("c:\quaroDex\BackupLog.txt", {"1;12/01/2026 10:00:00;4;old.zip;Manual", "3;2;12/01/2026 10:00:00;0.01 MB;4"})
+        File.WriteAllLines(BackupLog, {"1;12/01/2026 10:00:00;4;old.zip;Manual", "3;2;12/01/2026 10:00:00;0.01 MB;4"})
         LoadSettings()
         Dim docs As String = SelectDocs()
         Dim backups As String = MakeFolder("backups")
@@ -29,7 +29,7 @@ Public Class BackupTests
         Using zip As ZipArchive = ZipFile.OpenRead(CurrBackupFile)
             Assert.Equal({EntryName(Path.Combine(docs, "a.doc")), EntryName(Path.Combine(docs, "b.txt"))}, zip.Entries.Select(Function(e) e.FullName).OrderBy(Function(n) n).ToArray())
         End Using
-        Dim log As String() = File.ReadAllLines("c:\quaroDex\BackupLog.txt").Skip(2).Select(Function(l) l.Split(";"c)).Select(Function(r) String.Join(";", r.Where(Function(f, i) Not (f.Contains("/") Or f.Contains(":"))))).ToArray()
+        Dim log As String() = File.ReadAllLines(BackupLog).Skip(2).Select(Function(l) l.Split(";"c)).Select(Function(r) String.Join(";", r.Where(Function(f, i) Not (f.Contains("/") Or f.Contains(":"))))).ToArray()
         Assert.Equal({"1;5;Manual", "3;2;0.00 MB;5"}, log)
         Assert.Equal(5, LastBackupNumber)
         Assert.Equal("2", LastBackupNumFiles)
@@ -49,7 +49,7 @@ Public Class BackupTests
         Dim missing As String = Path.Combine(backups, "gone")
         Assert.Equal({"Backup Folder " & missing & " Cannot be Found - Please Select Another Folder"}, Messages(Sub() Run_Backup(missing)))
         Assert.Empty(Directory.GetFiles(backups))
-        Assert.Equal({"1", "9", "1", "9"}, File.ReadAllLines("c:\quaroDex\BackupLog.txt").Select(Function(l) l.Split(";"c)(0)).ToArray())
+        Assert.Equal({"1", "9", "1", "9"}, File.ReadAllLines(BackupLog).Select(Function(l) l.Split(";"c)(0)).ToArray())
         Assert.Equal("Backup NOT Completed", BackupStatus)
         Assert.Equal(0, LastBackupNumber)
     End Sub
@@ -68,7 +68,7 @@ Public Class BackupTests
         menu.Timer1_Tick(Nothing, EventArgs.Empty)
         menu.Timer1.Stop()
         Assert.Single(Directory.GetFiles(BackupDir, "*.zip"))
-        Assert.EndsWith(";Auto", File.ReadAllLines("c:\quaroDex\BackupLog.txt")(0))
+        Assert.EndsWith(";Auto", File.ReadAllLines(BackupLog)(0))
         Assert.Equal(due.AddDays(movedDays), NextBackup)
         NextBackup = Nothing
         Load_Schedule()

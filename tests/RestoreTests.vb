@@ -7,7 +7,7 @@ Public Class RestoreTests
     <Fact>
     Public Sub ListShowsEachBackupAndWhetherItCompleted()
         NewWorkingFolder()
-        File.WriteAllLines("c:\quaroDex\BackupLog.txt", {
+        File.WriteAllLines(BackupLog, {
             "1;d1;1;f1.zip;Manual", "3;1234;d1;1.50 MB;1",
             "1;d2;2;f2.zip;Auto",
             "1;d3;3;f3.zip;Manual", "9;d3;3",
@@ -23,18 +23,18 @@ Public Class RestoreTests
         restore.Hide()  ' Closing it would show the menu
 
         ' A line that cannot be read stops the list, and the log is released for the next backup.
-        File.WriteAllLines("c:\quaroDex\BackupLog.txt", {"1;d1;1;f1.zip;Manual", "1;d2;x;f2.zip;Manual"})
+        File.WriteAllLines(BackupLog, {"1;d1;1;f1.zip;Manual", "1;d2;x;f2.zip;Manual"})
         restore = New EDRestore
         Assert.Single(Messages(AddressOf restore.Show))
         restore.Hide()
-        File.AppendAllText("c:\quaroDex\BackupLog.txt", "9;d2;2")
+        File.AppendAllText(BackupLog, "9;d2;2")
     End Sub
 
     <Fact>
     Public Sub RestoreWritesTheArchivedFilesUnderTheChosenFolder()
         NewWorkingFolder()
         LoadSettings()
-        File.WriteAllLines("c:\quaroDex\TypesOfFiles.txt", {"All File Types;yes;ALL"})
+        File.WriteAllLines(TypesOfFiles, {"All File Types;yes;ALL"})
         ReDim InputTable(10)
         LoadExtensions(0)
         Dim docs As String = MakeFolder("docs", "a.doc", "b.jpg")
@@ -52,7 +52,7 @@ Public Class RestoreTests
     <Fact>
     Public Sub RestoreRefusesNoSelectionUnfinishedBackupAndMissingArchive()
         NewWorkingFolder()
-        File.WriteAllLines("c:\quaroDex\BackupLog.txt", {"1;d1;1;" & Path.GetFullPath("gone.zip") & ";Manual", "3;1;d1;0.01 MB;1", "1;d2;2;x.zip;Manual", "9;d2;2"})
+        File.WriteAllLines(BackupLog, {"1;d1;1;" & Path.GetFullPath("gone.zip") & ";Manual", "3;1;d1;0.01 MB;1", "1;d2;2;x.zip;Manual", "9;d2;2"})
         Dim restore As New EDRestore
         restore.Show()
         Dim refusals As New List(Of String)

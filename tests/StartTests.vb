@@ -4,8 +4,8 @@ Public Class StartTests
     Public Sub MenuReadsSavedSettingsAndOpensTheScheduleStep()
         NewWorkingFolder()
         Dim docs As String = MakeFolder("docs", "a.doc")
-        File.WriteAllLines("c:\quaroDex\FoldersToSearch.txt", {docs, MakeFolder("more")})
-        File.WriteAllLines("c:\quaroDex\BackupLog.txt", {"1;12/01/2026 10:00:00;7;x.zip;Manual", "3;12;12/01/2026 10:00:00;1.50 MB;7"})
+        File.WriteAllLines(FoldersToSearch, {docs, MakeFolder("more")})
+        File.WriteAllLines(BackupLog, {"1;12/01/2026 10:00:00;7;x.zip;Manual", "3;12;12/01/2026 10:00:00;1.50 MB;7"})
         Dim menu As New Edmenu
         menu.Show()
         menu.Timer1.Stop()

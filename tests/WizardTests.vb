@@ -43,15 +43,15 @@ Public Class WizardTests
         wizard.GroupBox1.Visible = True  ' the Folder Search step
         wizard.TreeView1.Nodes(0).Nodes.Cast(Of TreeNode).Single(Function(n) n.Text = "sub").Checked = True
         ' A save that fails, then one that succeeds.
-        File.Delete("c:\quaroDex\FoldersToSearch.txt")
-        Directory.CreateDirectory("c:\quaroDex\FoldersToSearch.txt")
+        File.Delete(FoldersToSearch)
+        Directory.CreateDirectory(FoldersToSearch)
         Assert.Single(Messages(Sub() wizard.Button1.PerformClick()))
-        Directory.Delete("c:\quaroDex\FoldersToSearch.txt")
+        Directory.Delete(FoldersToSearch)
         wizard.Button1.PerformClick()
         Assert.Equal("Changes Have Been Saved", wizard.Label6.Text)
         Assert.Equal({subFolder, deep}, wizard.ListBox2.Items.Cast(Of String).ToArray())
         wizard.Close()
-        Assert.Equal({subFolder, deep}, File.ReadAllLines("c:\quaroDex\FoldersToSearch.txt"))
+        Assert.Equal({subFolder, deep}, File.ReadAllLines(FoldersToSearch))
         ReDim ConfigTable(1000) : NumConfigEntries = 0
         Load_Folders_To_Search()
         Assert.Equal({subFolder, deep}, ConfigTable)
@@ -114,12 +114,12 @@ Public Class WizardTests
         wizard.ListView2.Items(4).Checked = True
         wizard.Button2.PerformClick()
         wizard.Close()
-        Assert.Equal("Photos;yes;jpg;jpeg;bmp;png;gif;tif;tiff", File.ReadAllLines("c:\quaroDex\TypesOfFiles.txt")(4))
+        Assert.Equal("Photos;yes;jpg;jpeg;bmp;png;gif;tif;tiff", File.ReadAllLines(TypesOfFiles)(4))
         ReDim InputTable(10)
         LoadExtensions(0)
         Assert.Equal({"no", "yes", "no", "no", "yes", "no", "no"}, InputTable.Select(Function(row) CStr(row(1))).ToArray())
         ' More types than the table first held are all read.
-        File.WriteAllLines("c:\quaroDex\TypesOfFiles.txt", Enumerable.Range(1, 12).Select(Function(n) "Type " & n & ";no;t" & n))
+        File.WriteAllLines(TypesOfFiles, Enumerable.Range(1, 12).Select(Function(n) "Type " & n & ";no;t" & n))
         Assert.Empty(Messages(Sub() LoadExtensions(0)))
         Assert.Equal("Type 12", InputTable(11)(0))
     End Sub
